@@ -496,8 +496,8 @@ Public Class Form1
         Directory.CreateDirectory(RecFolder & "\Text")
 
         ' Both copies sit outside the Try below. A missing Master file throws to the caller.
-        File.Copy(DataFolderPM & "\kensaku.xsl", RecFolder & "\Text\kensaku.xsl", True)
-        File.Copy(DataFolderPM & "\stylexml.css", RecFolder & "\Styles\stylexml.css", True)
+        System.IO.File.Copy(DataFolderPM & "\kensaku.xsl", RecFolder & "\Text\kensaku.xsl", True)
+        System.IO.File.Copy(DataFolderPM & "\stylexml.css", RecFolder & "\Styles\stylexml.css", True)
 
         Dim wc As New WebClient
         Dim lists As New StringBuilder
@@ -1388,7 +1388,7 @@ Public Class Form1
             req = System.Net.WebRequest.Create(url)
             'HEADメソッドを設定
             '（データを取得せず、ヘッダのみ取得することで高速化）
-            req.Method = HttpMethods.Head
+            req.Method = Http.Head
             res = req.GetResponse()
             Console.WriteLine(CType(res, System.Net.HttpWebResponse).StatusCode)
             Return True
