@@ -108,7 +108,8 @@ Public Class Form1
         D_Houtei = GetSetting("nta", "houtei", "date", "")
 
         ' An empty value means nothing has been fetched yet. Declining leaves it empty, so the
-        ' prompt appears again on the next start. Exit Sub also skips the menu setup further down.
+        ' prompt appears again on the next start. Declining skips the import and the update check;
+        ' for an unregistered user the lock further down still applies.
         datacheck = GetSetting("nta", "base", "data", "")
 
         If datacheck = "" Then
@@ -116,7 +117,7 @@ Public Class Form1
             Dim kakunin As MsgBoxResult = MsgBox("これから質疑応答事例を取り込みます。この作業には高速通信下でも５分ほどかかります。よろしいですか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "確認")
             If kakunin = MsgBoxResult.No Then
 
-                Exit Sub
+                If regOK = 1 Then Exit Sub
 
             Else
 

@@ -35,7 +35,7 @@ Public Class regist
                 Me.Label1.Text = "登録キーが正しくありません。"
             End If
         ElseIf txt1 = "karitouroku" Then
-            kari = GetSetting("nta", "reg", "pass2")
+            kari = GetSetting("nta", "reg", "pass2", "0")
             If kari < 11 Then
                 SaveSetting("nta", "reg", "pass2", kari + 1)
                 MsgBox("仮登録しました。この登録は起動の都度必要です。" & vbNewLine & _
@@ -57,7 +57,7 @@ Public Class regist
                 Me.Label1.Text = "仮登録の回数が10を超えました。" & vbNewLine & "登録キーを入力してください。"
             End If
         ElseIf txt1 = "shiyou12345" Then
-            shiyou = GetSetting("nta", "reg", "pass3")
+            shiyou = GetSetting("nta", "reg", "pass3", "0")
             If shiyou < 6 Then
                 SaveSetting("nta", "reg", "pass3", shiyou + 1)
                 MsgBox("試用登録しました。この登録は起動の都度必要です。" & vbNewLine & _

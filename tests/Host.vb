@@ -91,9 +91,13 @@ Public MustInherit Class Host
     End Property
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Dispose()
-        Next
+        With Global.ntaQA.My.MyProject.Forms
+            .Form1 = Nothing
+            .Form2 = Nothing
+            .regist = Nothing
+            .rireki = Nothing
+            .getting = Nothing
+        End With
         For Each folder As String In written
             If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Next
