@@ -5,6 +5,7 @@ Public Class rireki
         Dim readText As String = ""
         readText = sr.ReadToEnd()
         Me.RichTextBox1.Text = readText
+        sr.Close()
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click

@@ -64,7 +64,7 @@ Public MustInherit Class Host
     ''' <summary>Writes a stored fetch of a category under the data folder, as GetData leaves it.</summary>
     Protected Function Stored(ByVal category As String, ByVal day As String) As String
         Dim folder As String = Path.Combine(DataFolderP, category, day)
-        written.Add(Path.Combine(DataFolderP, category))
+        written.Add(folder)
         Directory.CreateDirectory(Path.Combine(folder, "Text"))
         Directory.CreateDirectory(Path.Combine(folder, "Styles"))
         File.WriteAllText(Path.Combine(folder, "mokuji.txt"),

@@ -40,6 +40,9 @@ Namespace Mono.WebKit
                 Dim found As Integer = -1
                 AppendText(page.DocumentNode, fragment, text, found)
                 box.Text = text.ToString()
+                ' From the end back to the fragment, so that it comes to the top of the box.
+                box.SelectionStart = box.TextLength
+                box.ScrollToCaret()
                 box.SelectionStart = Math.Max(found, 0)
                 box.ScrollToCaret()
             Catch ex As System.Exception
