@@ -13,8 +13,9 @@ Public MustInherit Class Host
     Private ReadOnly written As New List(Of String)
 
     Protected Sub New()
-        ' The first-run prompt already answered.
+        ' The first-run prompt already answered, and the viewer pane's engine as the start command sets it.
         SaveSetting("nta", "base", "data", "1")
+        Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "webkit")
     End Sub
 
     ''' <summary>The main window as the program starts it: its default instance, shown and loaded.</summary>
