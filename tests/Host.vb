@@ -84,7 +84,7 @@ Public MustInherit Class Host
         Return folder
     End Function
 
-    ''' <summary>The Master files that the start command puts in place.</summary>
+    ''' <summary>The program's Master files, which the build copies beside it.</summary>
     Protected ReadOnly Property Master As String
         Get
             Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Master")

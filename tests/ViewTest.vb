@@ -6,10 +6,9 @@ Public Class ViewTest
 
     ''' <summary>The main window with 所得税 stored on 2023-01-01 and chosen from its menu.</summary>
     Private Function Opened() As Form1
+        SaveSetting("nta", "syotoku", "pass", "20230101")
         Dim main As Form1 = Start()
         Stored("所得税", "20230101")
-        SaveSetting("nta", "syotoku", "pass", "20230101")
-        Syotoku = "20230101"
         main.所得税ToolStripMenuItem.PerformClick()
         Return main
     End Function
