@@ -262,7 +262,7 @@ Public Class Form1
                             GetData(1)
                             D_Syotoku = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "所得税の処理終了"
@@ -273,7 +273,7 @@ Public Class Form1
                             GetData(1)
                             D_Gensen = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "源泉所得税の処理終了"
@@ -284,7 +284,7 @@ Public Class Form1
                             GetData(1)
                             D_Jouto = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "譲渡所得の処理終了"
@@ -295,7 +295,7 @@ Public Class Form1
                             GetData(1)
                             D_Souzoku = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "相続税・贈与税の処理終了"
@@ -306,7 +306,7 @@ Public Class Form1
                             GetData(1)
                             D_Zaisan = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "財産の評価の処理終了"
@@ -317,7 +317,7 @@ Public Class Form1
                             GetData(1)
                             D_Houjin = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "法人税の処理終了"
@@ -328,7 +328,7 @@ Public Class Form1
                             GetData(1)
                             D_Syouhi = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "消費税の処理終了"
@@ -339,7 +339,7 @@ Public Class Form1
                             GetData(1)
                             D_Inshi = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "印紙税の処理終了"
@@ -350,7 +350,7 @@ Public Class Form1
                             GetData(1)
                             D_Houtei = CheckD
                             If Koushin = 0 Then Koushin = 1
-                            NewData = TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
+                            NewData = NewData & TaxName & " の " & CheckD & " データを取り込みました。(" & Now.ToString("yyyy年MM月dd日") & ")" & vbCrLf
 
                         End If
                         ToolStripStatusLabel1.Text = "法定調書の処理終了"
@@ -595,6 +595,7 @@ Public Class Form1
             Dim sw2 As New StreamWriter(DataFolderTemp & "\" & swn, False, enju8)
             sw2.Write(sr.ReadToEnd)
             sw2.Close()
+            sr.Close()
 
         Loop
 
@@ -623,7 +624,7 @@ Public Class Form1
 
             fname = DataFolderTemp & "\" & fname
 
-            Dim Reader As New StreamReader(fname, enjpc)
+            Dim Reader As New StreamReader(fname, enju8)
             Dim Hiriti As Integer = 0
 
             ' Each page becomes one <Jou><Honbun> element. The first one opens without a close,
@@ -685,7 +686,8 @@ Public Class Form1
 
                     ' The deep relative prefixes are made absolute before the general
                     ' root-relative icon rewrite below. That rewrite runs afterwards, so for
-                    ' categories other than 源泉所得税 the icon path stays relative.
+                    ' categories other than 源泉所得税 the icon path stays relative until the page
+                    ' address resolves it further down.
                     hon = Regex.Replace(hon, "src=""../../../../../category/icon_img/no_img/", "src=""http://www.nta.go.jp/category/icon_img/no_img/", RegexOptions.IgnoreCase)
                     hon = Regex.Replace(hon, "src=""../../../../../", "src=""http://www.nta.go.jp/", RegexOptions.IgnoreCase)
                     hon = Regex.Replace(hon, "src=""../../../joho-zeikaishaku/shotoku/joto-sanrin/010625/img/", "src=""http://www.nta.go.jp/shiraberu/zeiho-kaishaku/joho-zeikaishaku/shotoku/joto-sanrin/010625/img/", RegexOptions.IgnoreCase)
@@ -711,6 +713,9 @@ Public Class Form1
                     Dim pass As String = Regex.Match(add, "http.+/").ToString
                     hon = Regex.Replace(hon, "src=""images", "src=""" + pass + "images", RegexOptions.IgnoreCase)
                     hon = Regex.Replace(hon, "src=""img", "src=""" + pass + "img", RegexOptions.IgnoreCase)
+                    ' Any other relative source resolves against the page address, as a browser does,
+                    ' so each source below has an absolute address and a file name to download.
+                    hon = Regex.Replace(hon, "src=""(?!http)([^""]+)""", Function(m) "src=""" & New Uri(New Uri(add), m.Groups(1).Value).AbsoluteUri & """", RegexOptions.IgnoreCase)
 
                     ' The page name becomes the h1 id, e.g. "01-05.htm" gives id "★01-05★".
                     ' MokujiTreeView stores "#★01-05★" as the node Tag, and TreeView1_AfterSelect
@@ -733,7 +738,6 @@ Public Class Form1
 
                             Dim WkImag As String = RecFolder & "\Images\"
                             ' The local name is the last path segment of the absolute address.
-                            ' Sources that are not http by this point give an empty name.
                             Dim Gzname As String = Regex.Match(chk.Item(h).ToString, "http.+?""").ToString.Replace("""", "")
                             Gzname = Regex.Replace(Gzname, "http.+/", "")
                             Dim Gzhou As String = Regex.Replace(Gzname, "^.+\.", "")
