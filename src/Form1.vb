@@ -177,6 +177,8 @@ Public Class Form1
 
         ToolStripStatusLabel1.Text = "一括取込処理を開始しました。しばらくお待ちください。"
         Dim i As Integer = 0
+        ' The loop below reuses the shown category's fields; they are put back at the end.
+        Dim Shown() As String = {SiteAdd, RootAdd, TaxName, Kubun, DF}
 
         Try
 
@@ -390,11 +392,14 @@ Public Class Form1
 
         End Try
 
-        ' Clearing SiteAdd makes ToolStripButton5 do nothing until a category is chosen again.
+        ' Putting back the shown category's fields keeps its tree, ToolStripButton5 and forced fetch
+        ' on that category; with none chosen yet they stay empty.
         getting.fc(1)
-        SiteAdd = ""
-        TaxName = ""
-        Kubun = ""
+        SiteAdd = Shown(0)
+        RootAdd = Shown(1)
+        TaxName = Shown(2)
+        Kubun = Shown(3)
+        DF = Shown(4)
 
     End Sub
     Sub MokujiTreeView(ByVal address As String, ByVal lm As String, ByVal tn As String)
@@ -1291,7 +1296,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Refetches whichever category was last selected, without the date check. A category must have
-    ''' been chosen first, since Junkai clears SiteAdd, TaxName and Kubun.
+    ''' been chosen first; Junkai puts its SiteAdd, TaxName and Kubun back.
     ''' </summary>
     Private Sub 強制取得ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 強制取得ToolStripMenuItem.Click, 強制取得ToolStripMenuItem1.Click
 

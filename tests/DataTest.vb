@@ -27,9 +27,14 @@ Public Class DataTest
     End Sub
 
     <Fact>
-    Public Sub Update_check_ends_in_a_message_instead_of_hanging()
+    Public Sub Update_check_ends_in_a_message_and_keeps_the_shown_category()
+        SaveSetting("nta", "syotoku", "pass", "20230101")
         Dim main As Form1 = Start()
+        Stored("所得税", "20230101")
         Trial(main)
+        main.所得税ToolStripMenuItem.PerformClick()
+        Dim shown As New List(Of String)
+        AddHandler main.WebBrowser1.Navigated, Sub(sender, e) shown.Add(Uri.UnescapeDataString(e.Url.ToString()))
 
         Dim title As String = Nothing
         OnModal(Sub(box)
@@ -40,7 +45,8 @@ Public Class DataTest
 
         Assert.Equal("エラーが発生しました。", title)
         Assert.False(Global.ntaQA.My.MyProject.Forms.getting.Visible)
-        Assert.Equal("", SiteAdd)
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes(1)
+        Assert.EndsWith("所得税/20230101/Text/qa.html#★01-02★", shown.Last())
     End Sub
 
     <Fact>

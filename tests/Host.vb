@@ -99,6 +99,8 @@ Public MustInherit Class Host
             .rireki = Nothing
             .getting = Nothing
         End With
+        ' The chosen category's shared fields, empty again as at a new start.
+        SiteAdd = Nothing : RootAdd = Nothing : Kubun = Nothing : DF = Nothing
         For Each folder As String In written
             If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Next
