@@ -1199,6 +1199,8 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        ' Until a category with stored data is chosen there is no folder to search.
+        If TaxName = "" Or DF = "" Then Exit Sub
         ' The keyword is placed inside a single-quoted XPath literal in contains(). A keyword with
         ' ' or XML markup characters breaks the stylesheet. An empty keyword matches every page.
         xsl1 = "<?xml version=""1.0"" encoding=""UTF-8"" ?><xsl:stylesheet version=""1.0"" xmlns:xsl=""http://www.w3.org/1999/XSL/Transform""><xsl:output method=""html"" version=""4.01"" encoding=""UTF-8"" indent=""yes"" /><xsl:template match=""/""><html><head><link rel=""stylesheet"" type=""text/css"" href=""../Styles/stylexml.css"" /><title>" + TaxName + "質疑応答事例</title></head><body><xsl:apply-templates select=""Joubun/Jou/Honbun[contains(.,'"

@@ -45,8 +45,9 @@ Public Class ViewTest
 
     <Fact>
     Public Sub Extraction_search_keeps_the_Q_and_As_with_the_keyword()
-        Dim main As Form1 = Opened()
-        Dim text As String = Path.Combine(DataFolderP, "所得税", "20230101", "Text")
+        SaveSetting("nta", "syotoku", "pass", "20230101")
+        Dim main As Form1 = Start()
+        Dim text As String = Path.Combine(Stored("所得税", "20230101"), "Text")
         Dim doubleClick As MethodInfo = GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
 
         doubleClick.Invoke(main.ToolStrip2, {EventArgs.Empty})
@@ -54,6 +55,9 @@ Public Class ViewTest
         Trial(main)
         doubleClick.Invoke(main.ToolStrip2, {EventArgs.Empty})
         Assert.True(main.ToolStripButton4.Visible)
+        ' Before a category is chosen there is nothing to search, and the click does nothing.
+        main.ToolStripButton4.PerformClick()
+        main.所得税ToolStripMenuItem.PerformClick()
 
         For Each search In {New With {.Keyword = "本拠", .Kept = {"住所の意義"}},
                             New With {.Keyword = "", .Kept = {"居住者の判定", "住所の意義", "通勤手当"}}}
