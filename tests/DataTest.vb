@@ -28,11 +28,8 @@ Public Class DataTest
 
     <Fact>
     Public Sub Update_check_ends_in_a_message_and_keeps_the_shown_category()
-        SaveSetting("nta", "syotoku", "pass", "20230101")
-        Dim main As Form1 = Start()
-        Stored("所得税", "20230101")
+        Dim main As Form1 = Opened()
         Trial(main)
-        main.所得税ToolStripMenuItem.PerformClick()
         Dim shown As New List(Of String)
         AddHandler main.WebBrowser1.Navigated, Sub(sender, e) shown.Add(Uri.UnescapeDataString(e.Url.ToString()))
 

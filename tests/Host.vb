@@ -62,6 +62,15 @@ Public MustInherit Class Host
         Return text
     End Function
 
+    ''' <summary>The main window with 所得税 stored on 2023-01-01 and chosen from its menu.</summary>
+    Protected Function Opened() As Form1
+        SaveSetting("nta", "syotoku", "pass", "20230101")
+        Dim main As Form1 = Start()
+        Stored("所得税", "20230101")
+        main.所得税ToolStripMenuItem.PerformClick()
+        Return main
+    End Function
+
     ''' <summary>Writes a stored fetch of a category under the data folder, as GetData leaves it.</summary>
     Protected Function Stored(ByVal category As String, ByVal day As String) As String
         Dim folder As String = Path.Combine(DataFolderP, category, day)

@@ -4,15 +4,6 @@ Imports System.Xml.Xsl
 Public Class ViewTest
     Inherits Host
 
-    ''' <summary>The main window with 所得税 stored on 2023-01-01 and chosen from its menu.</summary>
-    Private Function Opened() As Form1
-        SaveSetting("nta", "syotoku", "pass", "20230101")
-        Dim main As Form1 = Start()
-        Stored("所得税", "20230101")
-        main.所得税ToolStripMenuItem.PerformClick()
-        Return main
-    End Function
-
     <Fact>
     Public Sub Category_shows_its_table_of_contents_and_an_empty_one_none()
         Dim main As Form1 = Opened()
