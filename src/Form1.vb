@@ -82,7 +82,7 @@ Public Class Form1
         Else
 
             Dim sr As New IO.StreamReader(DataFolderP & "\rireki.txt", enju8)
-            KRireki = sr.ReadToEnd.ToString
+            KRireki = sr.ReadToEnd
             sr.Close()
 
         End If
@@ -250,7 +250,7 @@ Public Class Form1
 
                 Dim d As mshtml.IHTMLDocument2 = CType(WebBrowser2.Document.DomDocument, IHTMLDocument2)
                 LMDate = CDate(d.lastModified)
-                Dim CheckD As String = CStr(LMDate.ToString("yyyyMMdd"))
+                Dim CheckD As String = LMDate.ToString("yyyyMMdd")
 
                 Select Case i
                     Case 0
@@ -556,7 +556,7 @@ Public Class Form1
             ' mokuji.txt first holds the raw index HTML. It must be written before mokuji1 runs,
             ' because mokuji1 reads it and overwrites it with the list.
             Dim sw2 As New StreamWriter(RecFolder & "\mokuji.txt", False, enju8)
-            sw2.Write(Contents.ToString())
+            sw2.Write(Contents)
             sw2.Close()
 
             'Document、HTMLDocumentへの参照を解放します。
@@ -888,9 +888,8 @@ Public Class Form1
 
                     mids = Regex.Match(sline, "（.+）").ToString
                     title1 = koushu.ToString.PadLeft(4, "0")
-                    fname = ""
-                    fname = fname.Replace("/", "-").ToString.PadRight(15, " ")
-                    mokusb.AppendLine(fname & title1.ToString.PadRight(8, "0") & mids)
+                    fname = "".PadRight(15, " ")
+                    mokusb.AppendLine(fname & title1.PadRight(8, "0") & mids)
                     koushu = koushu + 1
                     koushu2 = 1
 
@@ -903,7 +902,7 @@ Public Class Form1
                     sline = Regex.Replace(sline, "</a><img src.+</p>", "<span class=""star"">★</span></a></p>")
                     fname = Regex.Match(sline, "href.+?htm", RegexOptions.IgnoreCase).ToString
                     fname = fname.Replace("href=""", "")
-                    fname = fname.Replace("/", "-").ToString.PadRight(15, " ")
+                    fname = fname.Replace("/", "-").PadRight(15, " ")
 
                     mids = Trim(Regex.Replace(sline, "<.+?>", "", RegexOptions.IgnoreCase))
                     title2 = koushu2.ToString.PadLeft(4, "0")
@@ -936,7 +935,7 @@ Public Class Form1
 
     End Sub
 
-    Private Function LastModify(ByVal address As String)
+    Private Function LastModify(ByVal address As String) As String
 
 
         WebBrowser2.Navigate(address)
@@ -949,10 +948,7 @@ Public Class Form1
 
         Dim d As mshtml.IHTMLDocument2 = CType(WebBrowser2.Document.DomDocument, IHTMLDocument2)
         LMDate = CDate(d.lastModified)
-        Dim fname1 As String = CStr(LMDate.ToString("yyyyMMdd"))
-
-
-        Return fname1
+        Return LMDate.ToString("yyyyMMdd")
     End Function
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
@@ -1232,11 +1228,9 @@ Public Class Form1
         Dim FindFlg As Boolean
 
         Dim doc2 As IHTMLDocument2 = CType(WebBrowser1.Document.DomDocument, IHTMLDocument2)
-        Dim body As mshtml.HTMLBody = CType(doc2, IHTMLDocument2).body
+        Dim body As mshtml.HTMLBody = doc2.body
 
-        Dim range As IHTMLTxtRange = CType(body, IHTMLBodyElement).createTextRange()
-
-        range = body.createTextRange()
+        Dim range As IHTMLTxtRange = body.createTextRange()
         ' Only this last assignment is used, so the search starts from the current selection.
         range = TryCast(doc2.selection.createRange(), IHTMLTxtRange)
 
