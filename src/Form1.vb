@@ -630,7 +630,6 @@ Public Class Form1
             fname = DataFolderTemp & "\" & fname
 
             Dim Reader As New StreamReader(fname, enju8)
-            Dim Hiriti As Integer = 0
 
             ' Each page becomes one <Jou><Honbun> element. The first one opens without a close,
             ' and the last is closed after the loop. The search stylesheet filters whole Honbun
@@ -777,8 +776,6 @@ Public Class Form1
                                     ' "a.gif(1).gif".
                                     Dim t2 As Byte = 0
 
-                                    Dim Nkensaku As String = System.IO.Path.GetFileNameWithoutExtension(WkImag & Gzname)
-
                                     While System.IO.File.Exists(WkImag & Gzname & "(" & t2 & ")." & Gzhou) = True
                                         t2 = t2 + 1
                                     End While
@@ -799,7 +796,6 @@ Public Class Form1
                     htmls.AppendLine(hon)
 
                 End If
-                Hiriti = Hiriti + 1
 
             End While
 
@@ -1224,7 +1220,6 @@ Public Class Form1
         Dim keyword As String = ToolStripTextBox2.Text
         If keyword = "" Then Return
 
-        Dim keyword2 As String = ""
         Dim FindFlg As Boolean
 
         Dim doc2 As IHTMLDocument2 = CType(WebBrowser1.Document.DomDocument, IHTMLDocument2)

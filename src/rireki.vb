@@ -2,9 +2,7 @@ Public Class rireki
 
     Private Sub rireki_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim sr As New System.IO.StreamReader(DataFolderP & "\rireki.txt", System.Text.Encoding.GetEncoding("UTF-8"))
-        Dim readText As String = ""
-        readText = sr.ReadToEnd()
-        Me.RichTextBox1.Text = readText
+        Me.RichTextBox1.Text = sr.ReadToEnd()
         sr.Close()
     End Sub
 
