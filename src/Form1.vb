@@ -1,11 +1,8 @@
 Imports System.Text.RegularExpressions
-Imports System
 Imports System.IO
 Imports System.Text
 Imports mshtml
 Imports System.Net
-Imports System.Collections.Generic
-Imports System.ComponentModel
 Imports System.Runtime.InteropServices
 Imports System.Net.WebRequestMethods
 

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports mshtml
-
-
 Module Module1
     Public user As String
     Public datacheck As String
