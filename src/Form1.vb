@@ -608,10 +608,10 @@ Public Class Form1
 
         htmls.AppendLine("<!DOCTYPE HTML><html><head><meta http-equiv=""Content-Type"" content=""text/html; charset=utf-8""><title></title><link href=""../Styles/stylexml.css"" rel=""stylesheet"" type=""text/css""></head><body>")
 
-        Dim sw5 As New StringBuilder
+        Dim xmls As New StringBuilder
 
 
-        sw5.AppendLine("<?xml version=""1.0"" encoding=""UTF-8"" ?><?xml-stylesheet type=""text/xsl"" href=""kensaku.xsl"" ?><Joubun>")
+        xmls.AppendLine("<?xml version=""1.0"" encoding=""UTF-8"" ?><?xml-stylesheet type=""text/xsl"" href=""kensaku.xsl"" ?><Joubun>")
 
 
         Dim kai As Byte = 0
@@ -633,9 +633,9 @@ Public Class Form1
             ' elements, so one page is one search hit.
             If kai = 0 Then
                 kai = 1
-                sw5.AppendLine("<Jou><Honbun>")
+                xmls.AppendLine("<Jou><Honbun>")
             Else
-                sw5.AppendLine("</Honbun></Jou><Jou><Honbun>")
+                xmls.AppendLine("</Honbun></Jou><Jou><Honbun>")
 
             End If
 
@@ -788,7 +788,7 @@ Public Class Form1
                     End If
 
 
-                    sw5.AppendLine(hon)
+                    xmls.AppendLine(hon)
 
                     htmls.AppendLine(hon)
 
@@ -803,7 +803,7 @@ Public Class Form1
 
         htmls.AppendLine("</body</html>")
 
-        sw5.AppendLine("</Honbun></Jou></Joubun>")
+        xmls.AppendLine("</Honbun></Jou></Joubun>")
 
         Dim sw As New StreamWriter(RecFolder & "\Text\qa.html", False, enju8)
 
@@ -815,7 +815,7 @@ Public Class Form1
 
         Dim sw4 As New StreamWriter(RecFolder & "\Text\qa.xml", False, enju8)
 
-        sw4.Write(sw5.AppendLine)
+        sw4.Write(xmls.AppendLine)
         sw4.Close()
 
         ' The temp folder is recreated at the top of GetData on the next call.
