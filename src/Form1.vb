@@ -12,7 +12,6 @@ Public Class Form1
 
     Public TaxName As String '現在の状態　所得税といった現在見ている税目を表す
     Public LMDate As Date '質疑応答事例が改定されたかを確認する為の日付を入れる　調べた日と異なれば　再度読み取ることを表す
-    Public Ver As String
     Dim enju8 As Encoding = Encoding.GetEncoding("UTF-8")
     Dim enjpc As Encoding = Encoding.GetEncoding("Shift-JIS")
     Dim xsl1 As String

@@ -1,5 +1,4 @@
 Module Module1
-    Public user As String
     Public datacheck As String
     Public chouri As String
     Public DataFolder As String
@@ -11,9 +10,7 @@ Module Module1
     Public RootAdd As String
     Public RecFolder As String
     Public DF As String
-    Public TaxName As String
     Public Kubun As String
-    Public FileSize As Integer
     Public regdata As String
 
     '設定保持
